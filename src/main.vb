@@ -33,18 +33,18 @@ Public Class main
         dir = Get_direction()
         lv.View = View.Details
         lv.GridLines = True
-        Dim fileinfo = New FileInfo(dir + "\ds_mtft.xml")
+        Dim fileinfo = New FileInfo(Path.Combine(dir, "ds_mtft.xml"))
 
         ' On first run a default dataset is written with its schema. The directory is created
         ' first, since WriteXml needs the folder to exist.
         If (fileinfo.Exists = False) Then
             func_mtfat.Write_default_Dataset()
             My.Computer.FileSystem.CreateDirectory(dir)
-            ds_mtft.WriteXml(dir + "\ds_mtft.xml", XmlWriteMode.WriteSchema)
+            ds_mtft.WriteXml(Path.Combine(dir, "ds_mtft.xml"), XmlWriteMode.WriteSchema)
         End If
         ' ReadSchema restores the column types, so l_day and l_week come back as dates for the
         ' casts in Check_ttime.
-        ds_mtft.ReadXml(dir + "\ds_mtft.xml", XmlReadMode.ReadSchema)
+        ds_mtft.ReadXml(Path.Combine(dir, "ds_mtft.xml"), XmlReadMode.ReadSchema)
         ' Any stored language other than Norwegian_L selects English.
         If My.Settings.language = Norwegian_L Then
             cm_change_l.SelectedIndex = 0
@@ -78,10 +78,9 @@ Public Class main
                 dr = d.Name
             End If
         Next
-        ' For drive "C:\" this gives "C:\Users\" + u_name + "\Documents\mtft\". The trailing
-        ' backslash means callers adding "\ds_mtft.xml" produce a doubled separator, which Windows
-        ' accepts.
-        Return (dr + "Users\" + u_name + "\Documents\mtft\")
+        ' For drive "C:\" this gives "C:\Users\" + u_name + "\Documents\mtft". Callers add the
+        ' file name with Path.Combine, so the same path is used on every platform.
+        Return Path.Combine(dr, "Users", u_name, "Documents", "mtft")
     End Function
     ''' <summary>
     ''' Returns the Run_timer slot for the id, or -1 when it has no running stopwatch.
@@ -459,7 +458,7 @@ Public Class main
     ''' already be True, or main_FormClosing would cancel the exit and only hide the form.
     ''' </summary>
     Private Sub CloseMtftToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles cm2_exit.Click
-        Me.ds_mtft.WriteXml(dir + "\ds_mtft.xml", XmlWriteMode.WriteSchema)
+        Me.ds_mtft.WriteXml(Path.Combine(dir, "ds_mtft.xml"), XmlWriteMode.WriteSchema)
         Me.cform = True
         Application.Exit()
     End Sub
@@ -478,7 +477,7 @@ Public Class main
     ''' Runs every 30000 ms and overwrites the whole file with data and schema.
     ''' </summary>
     Private Sub timer_save_Tick(sender As Object, e As EventArgs) Handles timer_save.Tick
-        Me.ds_mtft.WriteXml(dir + "\ds_mtft.xml", XmlWriteMode.WriteSchema)
+        Me.ds_mtft.WriteXml(Path.Combine(dir, "ds_mtft.xml"), XmlWriteMode.WriteSchema)
     End Sub
 
     Private Sub Cm_start_timer_Click(sender As Object, e As EventArgs) Handles cm_set_timer.Click
