@@ -379,8 +379,6 @@ Public Class main
         Dim s As String
         Dim id_task As Integer
 
-        id_task = Convert.ToInt32(lv.Items(lv.FocusedItem.Index).SubItems(5).Text)
-
         If My.Settings.language = English_L Then
             s = s_eng
         Else
@@ -389,6 +387,7 @@ Public Class main
 
         If MsgBox(s, MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
             If Me.lv.SelectedItems.Count > 0 Then
+                id_task = Convert.ToInt32(lv.Items(lv.FocusedItem.Index).SubItems(5).Text)
                 For lp As Integer = 0 To Me.ds_mtft.Tables("dt_task").Rows.Count - 1
 
                     If ds_mtft.Tables("dt_task").Rows(lp).Item("id") = id_task Then
@@ -532,7 +531,6 @@ Public Class main
             ' When remaining time reaches zero, the elapsed minutes go into spent_m, tm_day and
             ' tm_week. The row is greyed and the alarm form is shown with the task id and name.
             If t_left - elapsedTime.TotalMinutes <= 0 Then
-                Me.lv.Items(temp_index).BackColor = Color.Gray
                 Me.Set_timer(key_settimer).Restart()
 
                 For i As Integer = 0 To Me.ds_mtft.Tables("dt_task").Rows.Count - 1
@@ -569,6 +567,7 @@ Public Class main
                 Me.lookup_settimer.Remove(u_timer)
                 Me.lookup_settimer_value.Remove(u_timer)
                 Me.Update_listview()
+                Me.lv.Items(temp_index).BackColor = Color.Gray
                 Return
             End If
         Next
