@@ -130,6 +130,17 @@ Friend NotInheritable Class Program
            End Sub)
     End Sub
 
+    ''' <summary>Sets a countdown of these minutes on the first task, through the set timer dialog.</summary>
+    Public Sub Countdown(minutes As Integer)
+        Pick(0)
+        Click(Function() Main.cm_set_timer)
+        Ui(Sub()
+               Forms.timer_f.n_h.Value = 0
+               Forms.timer_f.n_m.Value = minutes
+           End Sub)
+        Click(Function() Forms.timer_f.bt_start)
+    End Sub
+
     ''' <summary>Clicks a menu item or button on the program's thread.</summary>
     Public Sub Click(item As Func(Of Object))
         Ui(Sub() item().PerformClick())

@@ -1,15 +1,5 @@
 ''' <summary>The set timer dialog, the end of a countdown and its alarm.</summary>
 Public Class TimerTests
-    Private Shared Sub Start_countdown(p As Program, minutes As Integer)
-        p.Pick(0)
-        p.Click(Function() p.Main.cm_set_timer)
-        p.Ui(Sub()
-                 p.Forms.timer_f.n_h.Value = 0
-                 p.Forms.timer_f.n_m.Value = minutes
-             End Sub)
-        p.Click(Function() p.Forms.timer_f.bt_start)
-    End Sub
-
     <Fact>
     Public Sub Set_timer_starts_a_countdown_of_the_hours_and_minutes()
         Using p As New Program()
@@ -37,7 +27,7 @@ Public Class TimerTests
             p.Click(Function() p.Main.cm_set_timer)
             p.Pick(0)
             p.Click(Function() p.Main.cm_start_task)
-            Start_countdown(p, 10)
+            p.Countdown(10)
             Assert.Equal({"select item", "Task is running, do you want stop it?"}, p.Said)
             Assert.Equal(0, p.Ui(Function() p.Main.lookup_settimer.Count))
         End Using
@@ -48,7 +38,7 @@ Public Class TimerTests
         File.Delete(Program.Sound)
         Using p As New Program()
             p.Add("write report")
-            Start_countdown(p, 1)
+            p.Countdown(1)
             Program.Pass(p.Main.Set_timer(0), 1.2)
             Program.Wait(Function() p.Ui(Function() p.Forms.run_alarm.Visible))
             Assert.Equal("Task: write report", p.Ui(Function() p.Forms.run_alarm.id.Text))
@@ -67,7 +57,7 @@ Public Class TimerTests
             p.Ui(Sub() p.Main.cm_change_l.SelectedIndex = 0)
             p.Click(Function() p.Main.cm_sound_notifi)
             p.Add("write report")
-            Start_countdown(p, 1)
+            p.Countdown(1)
             Program.Pass(p.Main.Set_timer(0), 1.2)
             Program.Wait(Function() p.Ui(Function() p.Forms.run_alarm.Visible))
             Assert.Equal("Oppgave: write report", p.Ui(Function() p.Forms.run_alarm.id.Text))
@@ -80,7 +70,7 @@ Public Class TimerTests
     Public Sub Alarm_renew_starts_the_countdown_again_and_close_closes_it()
         Using p As New Program()
             p.Add("write report")
-            Start_countdown(p, 1)
+            p.Countdown(1)
             Program.Pass(p.Main.Set_timer(0), 1.2)
             Program.Wait(Function() p.Ui(Function() p.Forms.run_alarm.Visible))
             p.Click(Function() p.Forms.run_alarm.bt_renew)
