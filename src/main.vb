@@ -459,6 +459,7 @@ Public Class main
     Private Sub CloseMtftToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles cm2_exit.Click
         Me.ds_mtft.WriteXml(Path.Combine(dir, "ds_mtft.xml"), XmlWriteMode.WriteSchema)
         Me.cform = True
+        Me.nicon.Visible = False
         Application.Exit()
     End Sub
 

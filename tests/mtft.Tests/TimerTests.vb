@@ -62,7 +62,8 @@ Public Class TimerTests
             Program.Wait(Function() p.Ui(Function() p.Forms.run_alarm.Visible))
             Assert.Equal("Oppgave: write report", p.Ui(Function() p.Forms.run_alarm.id.Text))
             p.Raise(Function() p.Forms.run_alarm, "OnActivated", EventArgs.Empty)
-            Program.Wait(Function() File.Exists(Program.Sound))
+            Program.Wait(Function() File.Exists(Program.Sound) AndAlso New FileInfo(Program.Sound).Length > 0)
+            Assert.True(p.Ui(Function() p.Forms.run_alarm.Visible))
         End Using
     End Sub
 

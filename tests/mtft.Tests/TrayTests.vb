@@ -25,6 +25,7 @@ Public Class TrayTests
             p.Click(Function() p.Main.cm_sound_notifi)
             p.Click(Function() p.Main.cm2_exit)
             Assert.True(p.Ended)
+            Assert.False(p.Main.nicon.Visible)
             Assert.Contains("write report", File.ReadAllText(p.DataFile))
             Assert.True(New Global.mtft.My.MySettings().s_notifi)
         End Using
