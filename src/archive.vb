@@ -93,7 +93,7 @@ Public Class archive
                 ' If several rows share the id, the last one is removed; with no match nothing
                 ' changes.
                 For i As Integer = 0 To main.ds_mtft.Tables("dt_archive").Rows.Count - 1 Step 1
-                    If lv_archive.Items(lv_archive.FocusedItem.Index).SubItems(3).Text = main.ds_mtft.Tables("dt_archive").Rows(i).Item("id") Then
+                    If item_select = main.ds_mtft.Tables("dt_archive").Rows(i).Item("id") Then
                         Result1 = i
                     End If
                 Next
@@ -134,7 +134,7 @@ Public Class archive
             If Result = MsgBoxResult.Ok Then
 
                 Dim Result1 As Integer = -1
-                find_id = Convert.ToInt32(lv_archive.Items(lv_archive.FocusedItem.Index).SubItems(3).Text)
+                find_id = item_select
 
                 For i = 0 To main.ds_mtft.Tables("dt_archive").Rows.Count - 1 Step 1
                     If find_id = main.ds_mtft.Tables("dt_archive").Rows(i).Item("id") Then

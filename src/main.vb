@@ -4,8 +4,8 @@ Imports System.Globalization
 Public Class main
     Public ds_mtft As New DataSet
     ''' <summary>
-    ''' Each array holds 31 slots, indices 0 to 30. cnt_rtimer and cnt_stimer give the slot used by
-    ''' the next start.
+    ''' Each array starts with 31 slots, indices 0 to 30, and grows when its counter passes the end.
+    ''' cnt_rtimer and cnt_stimer give the slot used by the next start.
     ''' </summary>
     Public Run_timer(30) As Stopwatch
     Public Set_timer(30) As Stopwatch
@@ -126,7 +126,7 @@ Public Class main
             Dim t_day As Integer = Me.ds_mtft.Tables("dt_task").Rows(lp).Item("tm_day")
             Dim t_week As Integer = Me.ds_mtft.Tables("dt_task").Rows(lp).Item("tm_week")
 
-            If (l_day.Day <> Now.Day) Then
+            If (l_day.Date <> Now.Date) Then
                 Me.ds_mtft.Tables("dt_task").Rows(lp).Item("tm_day") = 0
                 Me.ds_mtft.Tables("dt_task").Rows(lp).Item("l_day") = Now.Date
             End If
@@ -201,15 +201,16 @@ Public Class main
         lv.Items(lv.FocusedItem.Index).BackColor = Color.LightGreen
         lv.SelectedItems.Clear()
 
-        ' A task with a countdown from the set timer form cannot also get a plain stopwatch.
-        If Me.Check_settimer(id_n) <> -1 Then
+        ' A task with a countdown from the set timer form or a running stopwatch cannot get
+        ' another stopwatch.
+        If Me.Check_settimer(id_n) <> -1 Or Me.Check_runtimer(id_n) <> -1 Then
             MsgBox("timer is running")
             Return
         End If
 
 
         ' The stopwatch is stored, the id is mapped to its slot, then the counter moves on.
-        ' SortedList.Add throws if the id is already a key, so a task cannot be started twice.
+        If Me.cnt_rtimer > UBound(Me.Run_timer) Then ReDim Preserve Me.Run_timer(Me.cnt_rtimer)
         Me.Run_timer(Me.cnt_rtimer) = New Stopwatch()
         Me.Run_timer(Me.cnt_rtimer).Start()
         Me.lookup_runtimer.Add(id_n, Me.cnt_rtimer)
@@ -268,11 +269,12 @@ Public Class main
                         l_day = Me.ds_mtft.Tables(0).Rows(lp).Item("l_day")
                         t_day = Me.ds_mtft.Tables(0).Rows(lp).Item("tm_day")
 
-                        If l_day.Day = Now.Day Then
+                        If l_day.Date = Now.Date Then
                             Me.ds_mtft.Tables(0).Rows(lp).Item("tm_day") = (t_day + elapsedTime.TotalMinutes)
                         Else
                             Dim today As Date = Now.Date
                             Me.ds_mtft.Tables(0).Rows(lp).Item("l_day") = today
+                            Me.ds_mtft.Tables(0).Rows(lp).Item("tm_day") = elapsedTime.TotalMinutes
                         End If
 
                         Me.ds_mtft.Tables(0).Rows(lp).Item("spent_m") = elapsedTime.TotalMinutes + spent_m
@@ -283,6 +285,7 @@ Public Class main
                             Me.ds_mtft.Tables(0).Rows(lp).Item("tm_week") = t_week + elapsedTime.TotalMinutes
                         Else
                             Me.ds_mtft.Tables(0).Rows(lp).Item("l_week") = Now.Date
+                            Me.ds_mtft.Tables(0).Rows(lp).Item("tm_week") = elapsedTime.TotalMinutes
                         End If
 
                         Me.ds_mtft.Tables(0).Rows(lp).Item("spent_m") = elapsedTime.TotalMinutes + spent_m
@@ -544,12 +547,13 @@ Public Class main
                         l_day = Me.ds_mtft.Tables("dt_task").Rows(i).Item("l_day")
                         t_day = Me.ds_mtft.Tables("dt_task").Rows(i).Item("tm_day")
 
-                        If l_day.Day = Now.Day Then
+                        If l_day.Date = Now.Date Then
                             Me.ds_mtft.Tables("dt_task").Rows(i).Item("tm_day") = t_day + elapsedTime.TotalMinutes
                         Else
 
                             Dim today As Date = Now.Date
                             Me.ds_mtft.Tables("dt_task").Rows(i).Item("l_day") = today
+                            Me.ds_mtft.Tables("dt_task").Rows(i).Item("tm_day") = elapsedTime.TotalMinutes
                         End If
 
                         l_week = Me.Get_week_number(ds_mtft.Tables(0).Rows(i).Item("l_week"))
@@ -559,6 +563,7 @@ Public Class main
                             Me.ds_mtft.Tables("dt_task").Rows(i).Item("tm_week") = t_week + elapsedTime.TotalMinutes
                         Else
                             Me.ds_mtft.Tables("dt_task").Rows(i).Item("l_week") = Now.Date
+                            Me.ds_mtft.Tables("dt_task").Rows(i).Item("tm_week") = elapsedTime.TotalMinutes
                         End If
                     End If
                 Next

@@ -64,6 +64,7 @@ Public Class timer_f
         ' A new timer is made only when both checks return -1 for this task.
         If r = -1 And j = -1 Then
             'turn on timer
+            If main.cnt_stimer > UBound(main.Set_timer) Then ReDim Preserve main.Set_timer(main.cnt_stimer)
             main.Set_timer(main.cnt_stimer) = New Stopwatch()
             ' cnt_stimer is the slot for this timer; the two lookups tie the task id to that slot
             ' and to its minutes.

@@ -27,6 +27,7 @@ Public Class ArchiveTests
             Assert.Equal({"1", "write report", "5 min", "0"},
                          p.Ui(Function() p.Forms.archive.lv_archive.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Take(4).Select(Function(s) s.Text).ToArray()))
             p.Pick(1, Function() p.Forms.archive.lv_archive)
+            p.Reactivate = p.Ui(Function() p.Forms.archive)
             p.Click(Function() p.Forms.archive.cm_restore)
             Assert.Equal({"Do you want restore this item ?"}, p.Said)
             Assert.Equal({"write report"}, Listed(p))
@@ -44,6 +45,7 @@ Public Class ArchiveTests
             Assert.Equal(3, Listed(p).Length)
             p.Pick(0, Function() p.Forms.archive.lv_archive)
             p.Reply = DialogResult.OK
+            p.Reactivate = p.Ui(Function() p.Forms.archive)
             p.Click(Function() p.Forms.archive.cm_delete_this)
             Assert.Equal({"read mail", "call home"}, Listed(p))
             p.Click(Function() p.Forms.archive.cm_delete_all)

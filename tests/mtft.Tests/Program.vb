@@ -16,6 +16,8 @@ Friend NotInheritable Class Program
     Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "mtft-" & Guid.NewGuid().ToString("N"))
     Public ReadOnly Said As New List(Of String)
     Public Reply As DialogResult = DialogResult.OK
+    ''' <summary>The form that a closing dialog activates again, as a window manager does.</summary>
+    Public Reactivate As Form
     Public Main As main
     Public Forms As Global.mtft.My.MyProject.MyForms
     Private ReadOnly thread As Thread
@@ -187,6 +189,7 @@ Friend NotInheritable Class Program
             If f.Visible AndAlso (f.GetType().Name = "MessageBoxForm" OrElse f.GetType().Name = "DialogForm") Then
                 Dim text = f.GetType().GetField("msgbox_text", Hidden)
                 If text IsNot Nothing Then Said.Add(CStr(text.GetValue(f)))
+                If Reactivate IsNot Nothing Then GetType(Form).GetMethod("OnActivated", Hidden).Invoke(Reactivate, {EventArgs.Empty})
                 f.DialogResult = Reply
             End If
         Next

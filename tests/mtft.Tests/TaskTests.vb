@@ -46,15 +46,35 @@ Public Class TaskTests
     End Sub
 
     <Fact>
-    Public Sub Start_task_needs_a_selected_row_and_no_countdown()
+    Public Sub Start_task_needs_a_selected_row_with_no_countdown_or_stopwatch()
         Using p As New Program()
-            p.Add("write report")
+            p.Add("write report", "read mail")
             p.Click(Function() p.Main.cm_start_task)
             p.Countdown(10)
-            p.Pick(0)
-            p.Click(Function() p.Main.cm_start_task)
-            Assert.Equal({"select item", "timer is running"}, p.Said)
-            Assert.Equal(0, p.Ui(Function() p.Main.lookup_runtimer.Count))
+            For Each row In {0, 1, 1}
+                p.Pick(row)
+                p.Click(Function() p.Main.cm_start_task)
+            Next
+            Assert.Equal({"select item", "timer is running", "timer is running"}, p.Said)
+            Assert.Equal({1}, p.Ui(Function() p.Main.lookup_runtimer.Keys.ToArray()))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Start_task_and_set_timer_go_on_after_31_starts()
+        Using p As New Program()
+            p.Add("write report")
+            For i = 1 To 32
+                p.Pick(0)
+                p.Click(Function() p.Main.cm_start_task)
+                p.Pick(0)
+                p.Click(Function() p.Main.cm_stop_task)
+                p.Countdown(10)
+                p.Pick(0)
+                p.Click(Function() p.Main.cm_stop_task)
+            Next
+            Assert.Empty(p.Said)
+            Assert.Equal({32, 32}, {p.Ui(Function() p.Main.cnt_rtimer), p.Ui(Function() p.Main.cnt_stimer)})
         End Using
     End Sub
 
@@ -69,6 +89,31 @@ Public Class TaskTests
             p.Click(Function() p.Main.cm_stop_task)
             Assert.Equal({"5 min", "5 min", "5 min"}, {p.Cell(0, 2), p.Cell(0, 3), p.Cell(0, 4)})
             Assert.Equal(0, p.Ui(Function() p.Main.lookup_runtimer.Count))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Stop_task_and_countdown_end_on_a_new_day_and_week_start_those_totals_again()
+        Using p As New Program()
+            p.Add("write report")
+            Dim Last_week = Sub() p.Ui(Sub()
+                                           p.Tasks().Rows(0)("tm_day") = 7
+                                           p.Tasks().Rows(0)("tm_week") = 9
+                                           p.Tasks().Rows(0)("l_day") = Now.Date.AddDays(-1)
+                                           p.Tasks().Rows(0)("l_week") = Now.Date.AddDays(-8)
+                                       End Sub)
+            Last_week()
+            p.Pick(0)
+            p.Click(Function() p.Main.cm_start_task)
+            Program.Pass(p.Main.Run_timer(0), 5)
+            p.Pick(0)
+            p.Click(Function() p.Main.cm_stop_task)
+            Assert.Equal({"5 min", "5 min"}, {p.Cell(0, 3), p.Cell(0, 4)})
+            Last_week()
+            p.Countdown(1)
+            Program.Pass(p.Main.Set_timer(0), 1.2)
+            Program.Wait(Function() p.Ui(Function() p.Forms.run_alarm.Visible))
+            Assert.Equal({"6 min", "1 min", "1 min"}, {p.Cell(0, 2), p.Cell(0, 3), p.Cell(0, 4)})
         End Using
     End Sub
 
