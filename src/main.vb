@@ -29,8 +29,8 @@ Public Class main
     Public Const Norwegian_L As Integer = 1
     Public Const English_L As Integer = 2
     Public dir As String
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        dir = Get_direction()
+    Private Sub main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        dir = Get_directory()
         lv.View = View.Details
         lv.GridLines = True
         Dim fileinfo = New FileInfo(Path.Combine(dir, "ds_mtft.xml"))
@@ -66,7 +66,7 @@ Public Class main
         timer_revarse.Start()
         timer_save.Start()
     End Sub
-    Public Function Get_direction() As String
+    Public Function Get_directory() As String
         Dim allDrives() As DriveInfo = DriveInfo.GetDrives()
         Dim dr As String = String.Empty
         Dim u_name As String = Environment.UserName
@@ -406,7 +406,7 @@ Public Class main
         End If
     End Sub
 
-    Private Sub ResetTaskToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles cm_reset.Click
+    Private Sub cm_reset_Click(sender As Object, e As EventArgs) Handles cm_reset.Click
         Me.Reset_task()
     End Sub
 
@@ -459,14 +459,14 @@ Public Class main
     ''' The dataset is written before cform is set and Application.Exit is called. cform must
     ''' already be True, or main_FormClosing would cancel the exit and only hide the form.
     ''' </summary>
-    Private Sub CloseMtftToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles cm2_exit.Click
+    Private Sub cm2_exit_Click(sender As Object, e As EventArgs) Handles cm2_exit.Click
         Me.ds_mtft.WriteXml(Path.Combine(dir, "ds_mtft.xml"), XmlWriteMode.WriteSchema)
         Me.cform = True
         Me.nicon.Visible = False
         Application.Exit()
     End Sub
 
-    Private Sub ShowToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles cm2_show_mtft.Click
+    Private Sub cm2_show_mtft_Click(sender As Object, e As EventArgs) Handles cm2_show_mtft.Click
         Me.Show()
         Me.WindowState = FormWindowState.Normal
     End Sub
@@ -483,7 +483,7 @@ Public Class main
         Me.ds_mtft.WriteXml(Path.Combine(dir, "ds_mtft.xml"), XmlWriteMode.WriteSchema)
     End Sub
 
-    Private Sub Cm_start_timer_Click(sender As Object, e As EventArgs) Handles cm_set_timer.Click
+    Private Sub cm_set_timer_Click(sender As Object, e As EventArgs) Handles cm_set_timer.Click
 
         If Me.lv.SelectedItems.Count <= 0 Then
             MsgBox("select item")
@@ -693,7 +693,7 @@ Public Class main
         Return num
     End Function
 
-    Private Sub cm_archive_Click_1(sender As Object, e As EventArgs) Handles cm_archive.Click
+    Private Sub cm_archive_Click(sender As Object, e As EventArgs) Handles cm_archive.Click
         archive.Show()
     End Sub
 

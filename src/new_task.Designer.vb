@@ -23,19 +23,19 @@ Partial Class new_task
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(new_task))
-        Me.tb_ = New System.Windows.Forms.TextBox()
+        Me.tb_new = New System.Windows.Forms.TextBox()
         Me.lb = New System.Windows.Forms.Label()
         Me.bt_cancel = New System.Windows.Forms.Button()
-        Me.bt_rename = New System.Windows.Forms.Button()
+        Me.bt_save = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
-        'tb_
+        'tb_new
         '
-        Me.tb_.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.tb_.Location = New System.Drawing.Point(24, 65)
-        Me.tb_.Name = "tb_"
-        Me.tb_.Size = New System.Drawing.Size(313, 30)
-        Me.tb_.TabIndex = 0
+        Me.tb_new.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tb_new.Location = New System.Drawing.Point(24, 65)
+        Me.tb_new.Name = "tb_new"
+        Me.tb_new.Size = New System.Drawing.Size(313, 30)
+        Me.tb_new.TabIndex = 0
         '
         'lb
         '
@@ -58,16 +58,16 @@ Partial Class new_task
         Me.bt_cancel.TabIndex = 3
         Me.bt_cancel.UseVisualStyleBackColor = False
         '
-        'bt_rename
+        'bt_save
         '
-        Me.bt_rename.BackColor = System.Drawing.SystemColors.GradientActiveCaption
-        Me.bt_rename.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.bt_rename.Image = Global.mtft.My.Resources.Resources.add
-        Me.bt_rename.Location = New System.Drawing.Point(39, 116)
-        Me.bt_rename.Name = "bt_rename"
-        Me.bt_rename.Size = New System.Drawing.Size(60, 56)
-        Me.bt_rename.TabIndex = 2
-        Me.bt_rename.UseVisualStyleBackColor = False
+        Me.bt_save.BackColor = System.Drawing.SystemColors.GradientActiveCaption
+        Me.bt_save.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.bt_save.Image = Global.mtft.My.Resources.Resources.add
+        Me.bt_save.Location = New System.Drawing.Point(39, 116)
+        Me.bt_save.Name = "bt_save"
+        Me.bt_save.Size = New System.Drawing.Size(60, 56)
+        Me.bt_save.TabIndex = 2
+        Me.bt_save.UseVisualStyleBackColor = False
         '
         'new_task
         '
@@ -76,9 +76,9 @@ Partial Class new_task
         Me.BackColor = System.Drawing.SystemColors.GradientActiveCaption
         Me.ClientSize = New System.Drawing.Size(357, 189)
         Me.Controls.Add(Me.bt_cancel)
-        Me.Controls.Add(Me.bt_rename)
+        Me.Controls.Add(Me.bt_save)
         Me.Controls.Add(Me.lb)
-        Me.Controls.Add(Me.tb_)
+        Me.Controls.Add(Me.tb_new)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
@@ -90,8 +90,8 @@ Partial Class new_task
 
     End Sub
 
-    Friend WithEvents tb_ As TextBox
+    Friend WithEvents tb_new As TextBox
     Friend WithEvents lb As Label
-    Friend WithEvents bt_rename As Button
+    Friend WithEvents bt_save As Button
     Friend WithEvents bt_cancel As Button
 End Class

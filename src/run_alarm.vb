@@ -9,12 +9,12 @@ Public Class run_alarm
         Me.TopMost = True
     End Sub
 
-    Private Sub bt_cancel_Click(sender As Object, e As EventArgs) Handles bt_close.Click
+    Private Sub bt_close_Click(sender As Object, e As EventArgs) Handles bt_close.Click
         Me.Close()
         My.Computer.Audio.Stop()
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles bt_renew.Click
+    Private Sub bt_renew_Click(sender As Object, e As EventArgs) Handles bt_renew.Click
         timer_f.id_task = id_alarm
         timer_f.Start_timer()
         My.Computer.Audio.Stop()

@@ -6,7 +6,7 @@ Public Class timer_f
     ''' -1 means no task is chosen; Start_timer returns at once while it holds -1.
     ''' </summary>
     Public Shared id_task As Integer = -1
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles bt_cancel.Click
+    Private Sub bt_cancel_Click(sender As Object, e As EventArgs) Handles bt_cancel.Click
         Me.Hide()
         id_task = -1
     End Sub

@@ -6,14 +6,14 @@ Public Class TaskTests
             p.Click(Function() p.Main.cm_new_task)
             Assert.True(p.Ui(Function() p.Forms.new_task.Visible))
             For Each name In {"write report", ""}
-                p.Ui(Sub() p.Forms.new_task.tb_.Text = name)
-                p.Raise(Function() p.Forms.new_task.tb_, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
+                p.Ui(Sub() p.Forms.new_task.tb_new.Text = name)
+                p.Raise(Function() p.Forms.new_task.tb_new, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
             Next
-            p.Ui(Sub() p.Forms.new_task.tb_.Text = "read mail")
-            p.Click(Function() p.Forms.new_task.bt_rename)
+            p.Ui(Sub() p.Forms.new_task.tb_new.Text = "read mail")
+            p.Click(Function() p.Forms.new_task.bt_save)
             Assert.Equal({"write report", "read mail"}, {p.Cell(0, 1), p.Cell(1, 1)})
             Assert.Equal(2, p.Ui(Function() p.Tasks().Rows.Count))
-            Assert.Equal("", p.Ui(Function() p.Forms.new_task.tb_.Text))
+            Assert.Equal("", p.Ui(Function() p.Forms.new_task.tb_new.Text))
         End Using
     End Sub
 
@@ -21,14 +21,14 @@ Public Class TaskTests
     Public Sub New_task_Escape_hides_and_keeps_the_text_and_cancel_clears_it()
         Using p As New Program()
             p.Click(Function() p.Main.cm_new_task)
-            p.Ui(Sub() p.Forms.new_task.tb_.Text = "write")
-            p.Raise(Function() p.Forms.new_task.tb_, "OnKeyPress", New KeyPressEventArgs(ChrW(27)))
+            p.Ui(Sub() p.Forms.new_task.tb_new.Text = "write")
+            p.Raise(Function() p.Forms.new_task.tb_new, "OnKeyPress", New KeyPressEventArgs(ChrW(27)))
             Assert.False(p.Ui(Function() p.Forms.new_task.Visible))
-            Assert.Equal("write", p.Ui(Function() p.Forms.new_task.tb_.Text))
+            Assert.Equal("write", p.Ui(Function() p.Forms.new_task.tb_new.Text))
             p.Click(Function() p.Main.cm_new_task)
             p.Click(Function() p.Forms.new_task.bt_cancel)
             Assert.False(p.Ui(Function() p.Forms.new_task.Visible))
-            Assert.Equal("", p.Ui(Function() p.Forms.new_task.tb_.Text))
+            Assert.Equal("", p.Ui(Function() p.Forms.new_task.tb_new.Text))
             Assert.Equal(0, p.Ui(Function() p.Tasks().Rows.Count))
         End Using
     End Sub
