@@ -123,8 +123,6 @@ Public Class main
             l_day = Me.ds_mtft.Tables("dt_task").Rows(lp).Item("l_day")
             l_week = Me.ds_mtft.Tables("dt_task").Rows(lp).Item("l_week")
             w_num = Me.Get_week_number(l_week)
-            Dim t_day As Integer = Me.ds_mtft.Tables("dt_task").Rows(lp).Item("tm_day")
-            Dim t_week As Integer = Me.ds_mtft.Tables("dt_task").Rows(lp).Item("tm_week")
 
             If (l_day.Date <> Now.Date) Then
                 Me.ds_mtft.Tables("dt_task").Rows(lp).Item("tm_day") = 0
@@ -144,9 +142,8 @@ Public Class main
     ''' </summary>
     Public Sub Update_listview()
         Me.lv.Items.Clear()
-        Dim List_id As New List(Of Integer)
-        Dim i_id As New Integer
-        Dim e As ListViewItem
+        Dim i_id As Integer
+        Dim lv_item As ListViewItem
 
         For lp As Integer = 0 To Me.ds_mtft.Tables("dt_task").Rows.Count - 1
             Dim s_arry(6) As String
@@ -156,13 +153,13 @@ Public Class main
             s_arry(2) = Me.ds_mtft.Tables(0).Rows(lp).Item("spent_m").ToString + " min"
 
             ' Zero day or week totals are shown as blank cells rather than "0 min".
-            If Me.ds_mtft.Tables(0).Rows(lp).Item("tm_day") = (0) Then
+            If Me.ds_mtft.Tables(0).Rows(lp).Item("tm_day") = 0 Then
                 s_arry(3) = ""
             Else
                 s_arry(3) = Me.ds_mtft.Tables(0).Rows(lp).Item("tm_day").ToString + " min"
             End If
 
-            If Me.ds_mtft.Tables(0).Rows(lp).Item("tm_week") = (0) Then
+            If Me.ds_mtft.Tables(0).Rows(lp).Item("tm_week") = 0 Then
                 s_arry(4) = ""
             Else
                 s_arry(4) = Me.ds_mtft.Tables(0).Rows(lp).Item("tm_week").ToString + " min"
@@ -171,19 +168,19 @@ Public Class main
             s_arry(5) = i_id.ToString
             s_arry(6) = ""
 
-            e = New ListViewItem(s_arry)
+            lv_item = New ListViewItem(s_arry)
 
             ' Tasks with a running stopwatch are shown green. Countdown rows are coloured by
             ' Revarse.
             If Me.lookup_runtimer.Count <> 0 Then
                 For lpp As Integer = 0 To Me.lookup_runtimer.Count - 1
                     If Me.lookup_runtimer.Keys(lpp) = i_id Then
-                        e.BackColor = Color.LightGreen
+                        lv_item.BackColor = Color.LightGreen
                     End If
                 Next
             End If
 
-            Me.lv.Items.Add(e)
+            Me.lv.Items.Add(lv_item)
         Next
     End Sub
 
@@ -230,12 +227,12 @@ Public Class main
         If Me.lv.SelectedItems.Count <= 0 Then
             MsgBox("Please select item", MsgBoxStyle.Information)
         Else
-            Dim u_timer, key_runtimer, key_settimer, value_setimer As Integer
+            Dim u_id, key_runtimer, key_settimer, value_timer As Integer
             Dim elapsedTime As TimeSpan
-            u_timer = Me.lv.Items(Me.lv.FocusedItem.Index).SubItems(5).Text
+            u_id = Me.lv.Items(Me.lv.FocusedItem.Index).SubItems(5).Text
             Me.lv.SelectedItems.Clear()
-            key_runtimer = Me.lookup_runtimer.IndexOfKey(u_timer)
-            key_settimer = Me.lookup_settimer.IndexOfKey(u_timer)
+            key_runtimer = Me.lookup_runtimer.IndexOfKey(u_id)
+            key_settimer = Me.lookup_settimer.IndexOfKey(u_id)
 
 
             ' IndexOfKey gives -1 for an id not in the lookup. A task may have a countdown, a
@@ -244,27 +241,27 @@ Public Class main
                 MsgBox("This task is not running")
             Else
                 If key_settimer <> -1 Then
-                    value_setimer = Me.lookup_settimer.Values(key_settimer)
-                    elapsedTime = Me.Set_timer(value_setimer).Elapsed
-                    Me.Set_timer(value_setimer).Reset()
-                    Me.lookup_settimer.Remove(u_timer)
-                    Me.lookup_settimer_value.Remove(u_timer)
+                    value_timer = Me.lookup_settimer.Values(key_settimer)
+                    elapsedTime = Me.Set_timer(value_timer).Elapsed
+                    Me.Set_timer(value_timer).Reset()
+                    Me.lookup_settimer.Remove(u_id)
+                    Me.lookup_settimer_value.Remove(u_id)
                 End If
 
                 ' This block runs after the countdown block. When both exist, the Run_timer
                 ' reading replaces the countdown reading in elapsedTime.
                 If key_runtimer <> -1 Then
-                    value_setimer = Me.lookup_runtimer.Values(key_runtimer)
-                    elapsedTime = Me.Run_timer(value_setimer).Elapsed
-                    Me.Run_timer(value_setimer).Reset()
-                    Me.lookup_runtimer.Remove(u_timer)
+                    value_timer = Me.lookup_runtimer.Values(key_runtimer)
+                    elapsedTime = Me.Run_timer(value_timer).Elapsed
+                    Me.Run_timer(value_timer).Reset()
+                    Me.lookup_runtimer.Remove(u_id)
                 End If
 
                 For lp As Integer = 0 To (Me.ds_mtft.Tables(0).Rows.Count - 1)
                     Dim spent_m, t_day, t_week As Integer
                     Dim l_day As Date
                     Dim l_week As Integer
-                    If (Me.ds_mtft.Tables(0).Rows(lp).Item("id") = u_timer) Then
+                    If (Me.ds_mtft.Tables(0).Rows(lp).Item("id") = u_id) Then
                         spent_m = Me.ds_mtft.Tables(0).Rows(lp).Item("spent_m")
                         l_day = Me.ds_mtft.Tables(0).Rows(lp).Item("l_day")
                         t_day = Me.ds_mtft.Tables(0).Rows(lp).Item("tm_day")
@@ -272,8 +269,7 @@ Public Class main
                         If l_day.Date = Now.Date Then
                             Me.ds_mtft.Tables(0).Rows(lp).Item("tm_day") = (t_day + elapsedTime.TotalMinutes)
                         Else
-                            Dim today As Date = Now.Date
-                            Me.ds_mtft.Tables(0).Rows(lp).Item("l_day") = today
+                            Me.ds_mtft.Tables(0).Rows(lp).Item("l_day") = Now.Date
                             Me.ds_mtft.Tables(0).Rows(lp).Item("tm_day") = elapsedTime.TotalMinutes
                         End If
 
@@ -288,7 +284,6 @@ Public Class main
                             Me.ds_mtft.Tables(0).Rows(lp).Item("tm_week") = elapsedTime.TotalMinutes
                         End If
 
-                        Me.ds_mtft.Tables(0).Rows(lp).Item("spent_m") = elapsedTime.TotalMinutes + spent_m
                         Me.lv.Items(Me.lv.FocusedItem.Index).BackColor = Color.White
                         Me.lv.Items(Me.lv.FocusedItem.Index).SubItems(3).Text = (t_day + elapsedTime.TotalMinutes).ToString + "New"
                     End If
@@ -326,20 +321,19 @@ Public Class main
         End If
 
         If MsgBox(s, MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
-            Dim i_id As Integer = -1
+            Dim row_index As Integer = -1
             For lp As Integer = 0 To Me.ds_mtft.Tables("dt_task").Rows.Count - 1
                 If Me.lv.Items(Me.lv.FocusedItem.Index).SubItems(5).Text = Me.ds_mtft.Tables("dt_task").Rows(lp).Item("id") Then
-                    i_id = lp
+                    row_index = lp
                     i_name = Me.ds_mtft.Tables("dt_task").Rows(lp).Item("name")
                     i_date = Me.ds_mtft.Tables("dt_task").Rows(lp).Item("date_create")
                     i_spent = Me.ds_mtft.Tables("dt_task").Rows(lp).Item("spent_m")
                 End If
             Next
 
-            ' i_id is a row index here, not a task id. It stays -1 when no row matches, and then
-            ' nothing is removed or archived.
-            If i_id <> -1 Then
-                Me.ds_mtft.Tables("dt_task").Rows.RemoveAt(i_id)
+            ' row_index stays -1 when no row matches, and then nothing is removed or archived.
+            If row_index <> -1 Then
+                Me.ds_mtft.Tables("dt_task").Rows.RemoveAt(row_index)
                 Me.lv.SelectedItems.Clear()
 
                 i_row = Me.ds_mtft.Tables("dt_archive").NewRow()
@@ -419,7 +413,7 @@ Public Class main
             Return
         End If
 
-        Dim key, ls_value, key_lv, value_day As Integer
+        Dim key, ls_value, key_lv As Integer
         Dim elapsedTime As TimeSpan
 
         For lp As Integer = 0 To Me.lookup_runtimer.Count - 1
@@ -496,33 +490,32 @@ Public Class main
     End Sub
 
     Public Sub Revarse()
-        Dim u_id, u_timer, key_settimer, value_setimer, t_left, t_pass, value_index As Integer
-        ' s_eng holds the localised label placed before the task name in the alarm form.
-        Dim s_name As String = Convert.ToString(0)
-        Dim s_eng As String = Convert.ToString(0)
+        Dim u_id, value_settimer, t_left, value_index As Integer
+        ' s_task holds the localised label placed before the task name in the alarm form.
+        Dim s_name As String = "0"
+        Dim s_task As String
         Dim elapsedTime As TimeSpan
         Dim temp_index As Integer
-        Dim t_text As String
         If My.Settings.language = Norwegian_L Then
-            s_eng = "Oppgave: "
+            s_task = "Oppgave: "
         Else
-            s_eng = "Task: "
+            s_task = "Task: "
         End If
 
         ' Only the first expired countdown is handled per call. It removes its own entries from
         ' both lookups, so the loop returns at once instead of going on with shifted indices. Any
         ' others expire on the next tick.
         For lp As Integer = 0 To Me.lookup_settimer.Count - 1
-            u_timer = Me.lookup_settimer.Keys(lp)
-            key_settimer = Me.lookup_settimer.Values(lp)
+            u_id = Me.lookup_settimer.Keys(lp)
+            value_settimer = Me.lookup_settimer.Values(lp)
 
-            value_index = Me.lookup_settimer_value.IndexOfKey(u_timer)
+            value_index = Me.lookup_settimer_value.IndexOfKey(u_id)
             t_left = Me.lookup_settimer_value.Values(value_index)
-            elapsedTime = Me.Set_timer(key_settimer).Elapsed
+            elapsedTime = Me.Set_timer(value_settimer).Elapsed
 
 
             For index As Integer = 0 To Me.lv.Items.Count - 1
-                If Me.lv.Items(index).SubItems(5).Text = u_timer.ToString Then
+                If Me.lv.Items(index).SubItems(5).Text = u_id.ToString Then
                     temp_index = index
                     ' Status shows remaining then passed minutes, each rounded by CInt. With
                     ' t_left 25 and 10.4 minutes elapsed this gives "15 R-10 P".
@@ -535,10 +528,10 @@ Public Class main
             ' When remaining time reaches zero, the elapsed minutes go into spent_m, tm_day and
             ' tm_week. The row is greyed and the alarm form is shown with the task id and name.
             If t_left - elapsedTime.TotalMinutes <= 0 Then
-                Me.Set_timer(key_settimer).Restart()
+                Me.Set_timer(value_settimer).Restart()
 
                 For i As Integer = 0 To Me.ds_mtft.Tables("dt_task").Rows.Count - 1
-                    If Me.ds_mtft.Tables("dt_task").Rows(i).Item("id") = (u_timer) Then
+                    If Me.ds_mtft.Tables("dt_task").Rows(i).Item("id") = u_id Then
                         Dim u_spent_m, t_day, t_week, l_week As Integer
                         Dim l_day As Date
                         u_spent_m = Me.ds_mtft.Tables("dt_task").Rows(i).Item("spent_m")
@@ -550,9 +543,7 @@ Public Class main
                         If l_day.Date = Now.Date Then
                             Me.ds_mtft.Tables("dt_task").Rows(i).Item("tm_day") = t_day + elapsedTime.TotalMinutes
                         Else
-
-                            Dim today As Date = Now.Date
-                            Me.ds_mtft.Tables("dt_task").Rows(i).Item("l_day") = today
+                            Me.ds_mtft.Tables("dt_task").Rows(i).Item("l_day") = Now.Date
                             Me.ds_mtft.Tables("dt_task").Rows(i).Item("tm_day") = elapsedTime.TotalMinutes
                         End If
 
@@ -568,10 +559,10 @@ Public Class main
                     End If
                 Next
                 run_alarm.Show()
-                run_alarm.id_alarm = u_timer
-                run_alarm.id.Text = s_eng + s_name
-                Me.lookup_settimer.Remove(u_timer)
-                Me.lookup_settimer_value.Remove(u_timer)
+                run_alarm.id_alarm = u_id
+                run_alarm.id.Text = s_task + s_name
+                Me.lookup_settimer.Remove(u_id)
+                Me.lookup_settimer_value.Remove(u_id)
                 Me.Update_listview()
                 Me.lv.Items(temp_index).BackColor = Color.Gray
                 Return
