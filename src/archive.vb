@@ -7,7 +7,7 @@ Public Class archive
     ''' </summary>
     Sub Archive_list()
         lv_archive.Items.Clear()
-        Dim len2, len1 As DateTime
+        Dim date_remove, date_create As DateTime
 
         For i = 0 To (main.ds_mtft.Tables("dt_archive").Rows.Count) - 1 Step 1
             Dim item(5) As String
@@ -18,12 +18,12 @@ Public Class archive
             ' The fourth column holds the id; delete and restore read it back through SubItems(3)
             ' to find the data row.
             item(3) = main.ds_mtft.Tables("dt_archive").Rows(i).Item("id")
-            len1 = main.ds_mtft.Tables("dt_archive").Rows(i).Item("date_create")
-            len2 = main.ds_mtft.Tables("dt_archive").Rows(i).Item("date_remove")
-            item(4) = len1
-            item(5) = len2
-            Dim tid1 As New ListViewItem(item)
-            lv_archive.Items.Add(tid1)
+            date_create = main.ds_mtft.Tables("dt_archive").Rows(i).Item("date_create")
+            date_remove = main.ds_mtft.Tables("dt_archive").Rows(i).Item("date_remove")
+            item(4) = date_create
+            item(5) = date_remove
+            Dim lv_item As New ListViewItem(item)
+            lv_archive.Items.Add(lv_item)
 
         Next
 
@@ -89,16 +89,16 @@ Public Class archive
         If item_select <> -1 Then
             Dim Result As MsgBoxResult = MsgBox(msg, MsgBoxStyle.OkCancel)
             If Result = MsgBoxResult.Ok Then
-                Dim Result1 As Integer = -1
+                Dim row_index As Integer = -1
                 ' If several rows share the id, the last one is removed; with no match nothing
                 ' changes.
                 For i As Integer = 0 To main.ds_mtft.Tables("dt_archive").Rows.Count - 1 Step 1
                     If item_select = main.ds_mtft.Tables("dt_archive").Rows(i).Item("id") Then
-                        Result1 = i
+                        row_index = i
                     End If
                 Next
-                If Result1 <> -1 Then
-                    main.ds_mtft.Tables("dt_archive").Rows.RemoveAt(Result1)
+                If row_index <> -1 Then
+                    main.ds_mtft.Tables("dt_archive").Rows.RemoveAt(row_index)
                 End If
 
             End If
@@ -114,7 +114,6 @@ Public Class archive
         Dim English_restore_this As String = "Do you want restore this item ?"
         Dim msg As String
         Dim item_select As Integer = -1
-        Dim find_id As Integer
 
         If My.Settings.language = language.English_L Then
             msg = English_restore_this
@@ -133,28 +132,27 @@ Public Class archive
 
             If Result = MsgBoxResult.Ok Then
 
-                Dim Result1 As Integer = -1
-                find_id = item_select
+                Dim row_index As Integer = -1
 
                 For i = 0 To main.ds_mtft.Tables("dt_archive").Rows.Count - 1 Step 1
-                    If find_id = main.ds_mtft.Tables("dt_archive").Rows(i).Item("id") Then
-                        Result1 = i
+                    If item_select = main.ds_mtft.Tables("dt_archive").Rows(i).Item("id") Then
+                        row_index = i
                     End If
                 Next
 
-                If Result1 <> -1 Then
+                If row_index <> -1 Then
 
                     ' Only date_create, name and spent_m are copied; the archive id and
                     ' date_remove are not carried over to the task row.
                     Dim dr As DataRow = main.ds_mtft.Tables("dt_task").NewRow
-                    dr.Item("date_create") = main.ds_mtft.Tables("dt_archive").Rows(Result1).Item("date_create")
-                    dr.Item("name") = main.ds_mtft.Tables("dt_archive").Rows(Result1).Item("name")
-                    dr.Item("spent_m") = main.ds_mtft.Tables("dt_archive").Rows(Result1).Item("spent_m")
+                    dr.Item("date_create") = main.ds_mtft.Tables("dt_archive").Rows(row_index).Item("date_create")
+                    dr.Item("name") = main.ds_mtft.Tables("dt_archive").Rows(row_index).Item("name")
+                    dr.Item("spent_m") = main.ds_mtft.Tables("dt_archive").Rows(row_index).Item("spent_m")
                     main.ds_mtft.Tables("dt_task").Rows.Add(dr)
 
                     ' Removed only after the task row is added, because the values are read from
                     ' this row.
-                    main.ds_mtft.Tables("dt_archive").Rows.RemoveAt(Result1)
+                    main.ds_mtft.Tables("dt_archive").Rows.RemoveAt(row_index)
 
 
                 End If

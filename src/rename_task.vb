@@ -47,8 +47,8 @@ Public Class rename_task
     End Sub
 
     Private Sub tb_KeyPress(sender As Object, e As KeyPressEventArgs) Handles tb.KeyPress
-        ' Chr(13) is Enter, so pressing Enter in the box renames like the button does.
-        If e.KeyChar = Chr(13) Then
+        ' Pressing Enter in the box renames like the button does.
+        If e.KeyChar = ChrW(Keys.Enter) Then
             Rename_task()
         End If
     End Sub

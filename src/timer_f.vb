@@ -1,6 +1,6 @@
 Public Class timer_f
 
-    Public Shared timer_slef As Stopwatch
+    Public Shared timer_self As Stopwatch
     Public h, m As Single
     ''' <summary>
     ''' -1 means no task is chosen; Start_timer returns at once while it holds -1.
@@ -17,8 +17,8 @@ Public Class timer_f
 
     Private Sub timer_f_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         Dim text_set As String
-        ' A language setting of 1 picks the Norwegian prefix; any other value picks English.
-        If My.Settings.language = 1 Then
+        ' Norwegian_L picks the Norwegian prefix; any other value picks English.
+        If My.Settings.language = language.Norwegian_L Then
             text_set = "Oppgave: "
         Else
             text_set = "Task: "
@@ -34,12 +34,12 @@ Public Class timer_f
 
     End Sub
     ''' <summary>
-    ''' Chr(13) is Enter and starts the timer; Chr(27) is Escape and only hides the dialog.
+    ''' Enter starts the timer; Escape only hides the dialog.
     ''' </summary>
     Private Sub n_m_KeyPress(sender As Object, e As KeyPressEventArgs) Handles n_m.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             Start_timer()
-        ElseIf e.KeyChar = Chr(27) Then
+        ElseIf e.KeyChar = ChrW(Keys.Escape) Then
             Me.Hide()
 
         End If
@@ -85,9 +85,9 @@ Public Class timer_f
     End Sub
 
     Private Sub n_h_KeyPress(sender As Object, e As KeyPressEventArgs) Handles n_h.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             Start_timer()
-        ElseIf e.KeyChar = Chr(27) Then
+        ElseIf e.KeyChar = ChrW(Keys.Escape) Then
             Me.Hide()
 
         End If
